@@ -116,7 +116,7 @@ Public Class Configuration
         End Set
     End Property
 
-    Public Property PathQuadero() As String
+    Public Property PathMedisoft() As String
         Get
             Return fPath
         End Get
