@@ -150,6 +150,14 @@ Public Class WebServicesClientProtocol
             End Set
         End Property
 
+        Public Overrides ReadOnly Property Headers As WebHeaderCollection
+            Get
+                Dim entetes As New WebHeaderCollection
+                entetes(HttpResponseHeader.ContentType) = ContentType
+                Return entetes
+            End Get
+        End Property
+
         Public Overrides Function GetResponseStream() As Stream
             Return fEnveloppe
         End Function
