@@ -231,7 +231,7 @@ Public Class FormMain
 
     Private Sub bConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bConfig.Click
         Dim fConfig As New FormConfig
-        FormConfig.ShowDialog()
+        fConfig.ShowDialog()
         ' The configuration is read again after the dialog so the buttons reflect the saved
         ' settings.
         Dim Config As New Configuration

@@ -58,8 +58,18 @@ Public Class MotDePasseTests
     <Fact>
     Public Sub LeNouveauMotDePasseRemplaceLAncien()
         Dim racine As String = Configurer()
-        FermerLesDialogues(AddressOf New ZalveLio.MotDePasse().ChangerMotPasseMachine)
-        Assert.NotEqual("secret1", New ZalveLio.Configuration().PWMachine)
+        Dim affiche As String = Nothing
+        Dim examiner As Action(Of Form) = Sub(dialogue) affiche = CType(dialogue, ZalveLio.FormConfig).ePWMachine.Text
+        Using fenetre As New ZalveLio.FormMain
+            fenetre.Show()
+            fenetre.bStart.PerformClick()
+            FermerLesDialogues(AddressOf fenetre.bConfig.PerformClick, examiner)
+            Assert.Equal("secret1", affiche)
+            FermerLesDialogues(AddressOf fenetre.bMotDePasse.PerformClick)
+            FermerLesDialogues(AddressOf fenetre.bConfig.PerformClick, examiner)
+        End Using
+        Assert.NotEqual("secret1", affiche)
+        Assert.Equal(New ZalveLio.Configuration().PWMachine, affiche)
         Assert.True(Inscrire(Adulte(racine & "GMF/", "A_000000000000016", "PASS90090901")))
 
         racine = Configurer()
