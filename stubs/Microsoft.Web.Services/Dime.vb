@@ -7,12 +7,12 @@ Imports System.Text
 
 Namespace Dime
 
+    ''' <summary>
+    ''' The TYPE_T of a DIME record: a media type (attachments) or an absolute URI (the envelope).
+    ''' </summary>
     Public Enum TypeFormatEnum
-        Unchanged = 0
         MediaType = 1
         AbsoluteUri = 2
-        Unknown = 3
-        None = 4
     End Enum
 
     ''' <summary>
