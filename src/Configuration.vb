@@ -71,7 +71,7 @@ Public Class Configuration
 
         xmlNode = xmlDocument.CreateElement("Path")
         ' Path is the only setting with a non-empty default, the application folder.
-        xmlNode.InnerXml = My.Application.Info.DirectoryPath
+        xmlNode.InnerText = My.Application.Info.DirectoryPath
         xmlElement.AppendChild(xmlNode)
 
         'Registres
@@ -203,9 +203,8 @@ Public Class Configuration
             xmlNL = xmlFichier.GetElementsByTagName(Element)
 
             If xmlNL.Count = 1 Then
-                ' InnerXml returns markup, so escaped characters come back escaped. A stored
-                ' "&amp;" is read as "&amp;", not "&".
-                PW = xmlNL.Item(0).InnerXml
+                ' InnerText returns the text unescaped: a stored "&amp;" is read as "&".
+                PW = xmlNL.Item(0).InnerText
             End If
         End If
 
@@ -224,56 +223,55 @@ Public Class Configuration
 
             xmlNL = xmlFichier.GetElementsByTagName("PWMachine")
             If xmlNL.Count = 1 Then
-                ' Assigning InnerXml parses the value as markup. A bare & or < makes it throw, and
-                ' then nothing is saved.
-                xmlNL.Item(0).InnerXml = fPWMachine
+                ' InnerText escapes the value, so a & or < is saved as it was typed.
+                xmlNL.Item(0).InnerText = fPWMachine
             End If
 
             xmlNL = xmlFichier.GetElementsByTagName("IDMachine")
             If xmlNL.Count = 1 Then
-                xmlNL.Item(0).InnerXml = fIDMachine
+                xmlNL.Item(0).InnerText = fIDMachine
             End If
 
             xmlNL = xmlFichier.GetElementsByTagName("NumeroGMF")
             If xmlNL.Count = 1 Then
-                xmlNL.Item(0).InnerXml = fNumeroGMF
+                xmlNL.Item(0).InnerText = fNumeroGMF
             End If
 
             xmlNL = xmlFichier.GetElementsByTagName("IdentifiantUtilisateur")
             If xmlNL.Count = 1 Then
-                xmlNL.Item(0).InnerXml = fIdentifiantUtilisateur
+                xmlNL.Item(0).InnerText = fIdentifiantUtilisateur
             End If
 
             xmlNL = xmlFichier.GetElementsByTagName("Path")
             If xmlNL.Count = 1 Then
-                xmlNL.Item(0).InnerXml = fPath
+                xmlNL.Item(0).InnerText = fPath
             Else
                 ' Path is the only tag recreated when it is absent, so a file without it gains it
                 ' on the next save.
                 Dim xmlNu As XmlNode = xmlFichier.CreateElement("Path")
-                xmlNu.InnerXml = fPath
+                xmlNu.InnerText = fPath
                 xmlFichier.DocumentElement.AppendChild(xmlNu)
             End If
 
             'Registres
             xmlNL = xmlFichier.GetElementsByTagName("GM-0006")
             If xmlNL.Count = 1 Then
-                xmlNL.Item(0).InnerXml = fGM0006
+                xmlNL.Item(0).InnerText = fGM0006
             End If
 
             xmlNL = xmlFichier.GetElementsByTagName("GM-0042")
             If xmlNL.Count = 1 Then
-                xmlNL.Item(0).InnerXml = fGM0042
+                xmlNL.Item(0).InnerText = fGM0042
             End If
 
             xmlNL = xmlFichier.GetElementsByTagName("GM-0057")
             If xmlNL.Count = 1 Then
-                xmlNL.Item(0).InnerXml = fGM0057
+                xmlNL.Item(0).InnerText = fGM0057
             End If
 
             xmlNL = xmlFichier.GetElementsByTagName("GM-0058")
             If xmlNL.Count = 1 Then
-                xmlNL.Item(0).InnerXml = fGM0058
+                xmlNL.Item(0).InnerText = fGM0058
             End If
 
             xmlFichier.Save(pathFichierXML)

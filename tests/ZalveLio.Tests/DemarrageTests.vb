@@ -32,10 +32,10 @@ Public Class DemarrageTests
 
     <Fact>
     Public Sub LaConfigurationEnregistreeEstRelue()
-        Dim racine As String = Configurer(motDePasse:="autre", gm0042:="OUI")
+        Dim racine As String = Configurer(motDePasse:="a&b<c", gm0042:="OUI")
         Dim conf As New ZalveLio.Configuration
         Assert.False(conf.ManqueInfo)
-        Assert.Equal("autre", conf.PWMachine)
+        Assert.Equal("a&b<c", conf.PWMachine)
         Assert.Equal("MACH01", conf.IDMachine)
         Assert.Equal("GMF123", conf.NumeroGMF)
         Assert.Equal("DR001", conf.IdentifiantUtilisateur)
