@@ -239,11 +239,11 @@ Public Class Inscription
     ''' <summary>
     ''' Appends a rep answer for the question code found in the reply. Codes are tested in order and
     ''' the last match wins, so a reply naming both GM-0006 and GM-0058 is answered for GM-0058
-    ''' only. Nothing is written when no code matches or its configured answer is empty. Here rep
-    ''' goes directly under the root element; Modification puts it under the root's single child
-    ''' instead.
+    ''' only. Nothing is written, and False returned, when no code matches or its configured answer
+    ''' is empty. Here rep goes directly under the root element; Modification puts it under the
+    ''' root's single child instead.
     ''' </summary>
-    Public Sub AjouterLaQuestionAuFichier(ByVal strRetourMessageErreur As String)
+    Public Function AjouterLaQuestionAuFichier(ByVal strRetourMessageErreur As String) As Boolean
 
         Dim strNumQuestion As String = ""
         Dim strRepondreQuestion As String = ""
@@ -283,15 +283,18 @@ Public Class Inscription
             ' Saving rewrites the source file, so the next send carries this answer.
             objFichierXML.Save(fPath)
             uGlobal.AjouterUnLog("Ajout de la réponse : " & strRepondreQuestion & " à la question : " & strNumQuestion)
+            Return True
         End If
 
-    End Sub
+        Return False
+    End Function
 
     ''' <summary>
     ''' Sends the whole XML file as a DIME attachment. A question reply is answered from
     ''' configuration and the request is sent again by calling this method, whose result becomes
-    ''' this call's result. GM-0012 counts as success: the patient is already enrolled and only
-    ''' awaits confirmation. On success the first response attachment is saved as the PDF.
+    ''' this call's result; a question that the configuration cannot answer fails. GM-0012 counts as
+    ''' success: the patient is already enrolled and only awaits confirmation. On success the first
+    ''' response attachment is saved as the PDF.
     ''' </summary>
     Public Function InscrireLePatient() As Boolean
 
@@ -315,10 +318,9 @@ Public Class Inscription
 
             If strMsgRetour <> String.Empty Then
 
-                If CestUneQuestion(strMsgRetour) Then
+                If CestUneQuestion(strMsgRetour) AndAlso AjouterLaQuestionAuFichier(strMsgRetour) Then
                     uGlobal.AjouterUnLog("La RAMQ demande une question")
 
-                    AjouterLaQuestionAuFichier(strMsgRetour)
                     btValide = InscrireLePatient()
                 ElseIf UCase(strMsgRetour).Contains("GM-0012") Then
                     uGlobal.AjouterUnLog("Le patient est déjà inscrit, il manque la confirmation : Erreur GM-0012")

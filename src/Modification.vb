@@ -128,7 +128,8 @@ Public Class Modification
 
     ''' <summary>
     ''' Sends the file as a DIME attachment along with the change type; a question reply is answered
-    ''' and the call repeated, as in Inscription. No GM-0012 case and no PDF are handled here.
+    ''' and the call repeated, as in Inscription; one that cannot be answered fails. No GM-0012 case
+    ''' and no PDF are handled here.
     ''' </summary>
     Private Function ModifierInscriptionSansNAM(ByVal TypeChangement As String) As Boolean
 
@@ -150,9 +151,8 @@ Public Class Modification
 
             If strMsgRetour <> String.Empty Then
 
-                If CestUneQuestion(strMsgRetour) Then
+                If CestUneQuestion(strMsgRetour) AndAlso AjouterLaQuestionAuFichier(strMsgRetour) Then
                     UGlobal.AjouterUnLog("La RAMQ demande une question")
-                    AjouterLaQuestionAuFichier(strMsgRetour)
                     btValide = ModifierInscriptionSansNAM(TypeChangement)
                 Else
                     UGlobal.AjouterUnRegistre("Impossible de modifier l'inscription de l'enfant : " & fNamParent, uGlobal.TraiterErreurXML(strMsgRetour), True, IO.Path.GetFileName(fPath))
@@ -173,9 +173,9 @@ Public Class Modification
 
     ''' <summary>
     ''' Same question matching as Inscription, last matching code wins, but rep is appended to the
-    ''' root's only child node, not the root itself.
+    ''' root's only child node, not the root itself. True when the answer was written.
     ''' </summary>
-    Public Sub AjouterLaQuestionAuFichier(ByVal strRetourMessageErreur As String)
+    Public Function AjouterLaQuestionAuFichier(ByVal strRetourMessageErreur As String) As Boolean
 
         Dim strNumQuestion As String = ""
         Dim strRepondreQuestion As String = ""
@@ -219,11 +219,12 @@ Public Class Modification
                 objfile.AppendChild(objEnfant)
                 objFichierXML.Save(fPath)
                 UGlobal.AjouterUnLog("Ajout de la réponse : " & strRepondreQuestion & " à la question : " & strNumQuestion)
-
+                Return True
             End If
         End If
 
-    End Sub
+        Return False
+    End Function
 
     ''' <summary>
     ''' Same flow as ModifierInscriptionSansNAM, identified by fNAM instead of the parent's number
@@ -249,9 +250,8 @@ Public Class Modification
 
             If strMsgRetour <> String.Empty Then
 
-                If CestUneQuestion(strMsgRetour) Then
+                If CestUneQuestion(strMsgRetour) AndAlso AjouterLaQuestionAuFichier(strMsgRetour) Then
                     UGlobal.AjouterUnLog("La RAMQ demande une question")
-                    AjouterLaQuestionAuFichier(strMsgRetour)
                     btValide = ModifierInscriptionAvecNAM(TypeChangement)
                 Else
                     UGlobal.AjouterUnRegistre("Impossible de modifier l'inscription du patient : " & fNAM, uGlobal.TraiterErreurXML(strMsgRetour), True, IO.Path.GetFileName(fPath))

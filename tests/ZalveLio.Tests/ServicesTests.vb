@@ -23,6 +23,10 @@ Public Class ServicesTests
         Assert.False(New ZalveLio.Inscription(refusee).InscrireLePatient())
         Assert.Contains("GM-0042", File.ReadAllText(refusee))
 
+        Configurer(utilisateur:="DR002", gm0042:="")
+        Assert.False(New ZalveLio.Inscription(Adulte(racine & "GMF/", "A_000000000000018", "AUTR20020202")).InscrireLePatient())
+        Assert.StartsWith("GM-0042", DernierRegistre()("Description").InnerText)
+
         Configurer(utilisateur:="DR003", gm0042:="OUI")
         Assert.True(Inscrire(Adulte(racine & "GMF/", "A_000000000000004", "AUTR20020202")))
     End Sub
