@@ -142,10 +142,16 @@ Public Class FormMain
             ' The first two characters choose the action. Files with any other prefix are left in
             ' the folder and listed again at every scan.
             unNomTrunc = IO.Path.GetFileNameWithoutExtension(ListBoxFichiers.Items(Ind).ToString).Substring(0, 2)
-            If unNomTrunc = "A_" Then InscrireUnPatient(ListBoxFichiers.Items(Ind).ToString)
-            If unNomTrunc = "M_" Then ModifierUnPatient(ListBoxFichiers.Items(Ind).ToString)
-            If unNomTrunc = "S_" Then DesinscrireUnPatient(ListBoxFichiers.Items(Ind).ToString)
-            If unNomTrunc = "L_" Then ObtenirListeGMF(ListBoxFichiers.Items(Ind).ToString)
+            ' A request that cannot be read (an M_ without its .txt, an S_ that fails its checks) is
+            ' logged and left in the folder, and the batch goes on with the next file.
+            Try
+                If unNomTrunc = "A_" Then InscrireUnPatient(ListBoxFichiers.Items(Ind).ToString)
+                If unNomTrunc = "M_" Then ModifierUnPatient(ListBoxFichiers.Items(Ind).ToString)
+                If unNomTrunc = "S_" Then DesinscrireUnPatient(ListBoxFichiers.Items(Ind).ToString)
+                If unNomTrunc = "L_" Then ObtenirListeGMF(ListBoxFichiers.Items(Ind).ToString)
+            Catch ex As Exception
+                AjouterUnLog("Impossible de traiter le fichier " & ListBoxFichiers.Items(Ind).ToString & " : " & ex.Message)
+            End Try
         Next
         ListBoxFichiers.Items.Clear()
     End Sub
@@ -199,7 +205,8 @@ Public Class FormMain
             bObtenirListe.Enabled = False
             bMotDePasse.Enabled = False
         Else
-            bStart.PerformClick()
+            ' PerformClick does nothing while the form is not yet visible, so the handler is called.
+            bStart_Click(bStart, EventArgs.Empty)
         End If
     End Sub
 

@@ -16,19 +16,21 @@ Public Class TraitementTests
         Ecrire(gmf & "S_000000000000013.xml", "<desinscription><NAM>TRAI70070702</NAM><PRENOM /><NAMPARENT /><RAISON>7</RAISON><DATE>2026-12-15</DATE></desinscription>")
         Ecrire(gmf & "S_000000000000014.xml", "<desinscription><NAM>TRAI70070709</NAM><PRENOM /><NAMPARENT /><RAISON>7</RAISON><DATE>2026-12-15</DATE></desinscription>")
         Ecrire(gmf & "L_000000000000013.xml", "<liste />")
+        Ecrire(gmf & "M_000000000000012.xml", "<modification><disp_resid /></modification>")
 
         Using fenetre As New ZalveLio.FormMain
             fenetre.Show()
             Dim limite As Date = Now.AddSeconds(40)
-            While Directory.GetFiles(gmf, "?_*.*").Length > 0 AndAlso Now < limite
+            While Directory.GetFiles(gmf, "?_*.*").Length > 1 AndAlso Now < limite
                 Application.DoEvents()
                 Threading.Thread.Sleep(50)
             End While
             Assert.Equal("Fichiers traités avec succès : 3", fenetre.ToolStripStatusLabelOk.Text)
             Assert.Equal("Fichiers en erreur : 1", fenetre.ToolStripStatusLabelErreur.Text)
+            Assert.True(fenetre.bStart.Enabled)
         End Using
 
-        Assert.Empty(Directory.GetFiles(gmf, "?_*.*"))
+        Assert.Equal({"M_000000000000012.xml"}, Directory.GetFiles(gmf, "?_*.*").Select(Function(f) Path.GetFileName(f)))
         Assert.True(File.Exists(gmf & "PDF/A_000000000000013.pdf"))
         Assert.Contains("TRAI70070701", File.ReadAllText(gmf & "liste.xml"))
         Assert.Equal({"S_000000000000014.xml"}, Directory.GetFiles(gmf & "Erreur").Select(Function(f) Path.GetFileName(f)))
