@@ -138,7 +138,7 @@ Public Class Desinscription
 
     Public Function DesinscrireUnPatient() As Boolean
         'Is Patient
-        If fNam <> "" And fNamParent = "" Then
+        If fNam <> "" And (fNamParent = "" Or fPrenom = "") Then
             Return DesinscrirePatientAvecNAM()
         Else
             Return DesinscrireEnfantSansNAM()
