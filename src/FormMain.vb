@@ -3,12 +3,12 @@ Public Class FormMain
     Private NbErreur As Integer
     Private NbOk As Integer
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bMotDePasse.Click
+    Private Sub bMotDePasse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bMotDePasse.Click
         Dim MotPasse As New MotDePasse
         MotPasse.ChangerMotPasseMachine()
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bObtenirListe.Click
+    Private Sub bObtenirListe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bObtenirListe.Click
         Dim Lst As New ObtenirListeGMF
         Dim Conf As New Configuration
         Lst.ObtenirListePatientGMF(Conf.PathMedisoft & "GMF\liste.xml", True)
