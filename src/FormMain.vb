@@ -58,28 +58,28 @@ Public Class FormMain
     Private Sub ModifierUnPatient(ByVal unPath As String)
         Dim conf As New Configuration
         Dim Modification As Modification
-        Dim NoPolice, NoSociete, Blabla, unPathTXT As String
-        Dim derroulement As Boolean
-        Dim CassetteTXT As System.IO.StreamReader
-        CassetteTXT = New IO.StreamReader(IO.Path.ChangeExtension(unPath, ".txt"))
-        NoPolice = CassetteTXT.ReadLine
-        Blabla = CassetteTXT.ReadLine
-        NoSociete = CassetteTXT.ReadLine
-        derroulement = False
-        CassetteTXT.Close()
+        Dim NAM, NAMParent, Prenom, unPathTXT As String
+        Dim Reussi As Boolean
+        Dim LecteurTXT As System.IO.StreamReader
+        LecteurTXT = New IO.StreamReader(IO.Path.ChangeExtension(unPath, ".txt"))
+        NAM = LecteurTXT.ReadLine
+        Prenom = LecteurTXT.ReadLine
+        NAMParent = LecteurTXT.ReadLine
+        Reussi = False
+        LecteurTXT.Close()
 
         ' ReadLine returns Nothing at end of file, and Nothing equals String.Empty here, so a
-        ' missing first line also takes the company path.
-        If NoPolice = String.Empty Then
-            Modification = New Modification(unPath, NoSociete, Blabla)
-            derroulement = Modification.ModifierInscription
+        ' missing first line also takes the newborn path.
+        If NAM = String.Empty Then
+            Modification = New Modification(unPath, NAMParent, Prenom)
+            Reussi = Modification.ModifierInscription
         Else
-            Modification = New Modification(unPath, NoPolice)
-            derroulement = Modification.ModifierInscription
+            Modification = New Modification(unPath, NAM)
+            Reussi = Modification.ModifierInscription
         End If
         unPathTXT = IO.Path.GetDirectoryName(unPath) & "\" & IO.Path.GetFileNameWithoutExtension(unPath) & ".txt"
         Try
-            If derroulement Then
+            If Reussi Then
                 IO.File.Delete(unPath)
                 IO.File.Delete(unPathTXT)
                 NbOk += 1
