@@ -32,8 +32,8 @@ Public Class FormConfig
     Private Sub FormConfig_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Fires from any control because KeyPreview is on, so Enter saves even while typing in a
         ' text box.
-        If e.KeyChar = ChrW(13) Then bOk.PerformClick() ' (return)
-        If e.KeyChar = ChrW(27) Then bCancel.PerformClick() ' (escape)
+        If e.KeyChar = ChrW(Keys.Enter) Then bOk.PerformClick()
+        If e.KeyChar = ChrW(Keys.Escape) Then bCancel.PerformClick()
     End Sub
 
     Private Sub bCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bCancel.Click
@@ -43,7 +43,7 @@ Public Class FormConfig
 
     Private Sub bDossier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bDossier.Click
         If FolderBrowserDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ePath.Text = FolderBrowserDialog.SelectedPath.ToString()
+            ePath.Text = FolderBrowserDialog.SelectedPath
             ' Drive roots already end in "\"; other folders get one added, so "C:\Medisoft"
             ' becomes "C:\Medisoft\".
             If Not ePath.Text.EndsWith("\") Then

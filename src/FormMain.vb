@@ -254,9 +254,9 @@ Public Class FormMain
     End Sub
 
     Private Sub FormMain_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' Escape (27) stops processing if it runs, otherwise closes the form; KeyPreview lets the
+        ' Escape stops processing if it runs, otherwise closes the form; KeyPreview lets the
         ' form see the key first.
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             If Timer.Enabled Then
                 bStart.PerformClick()
             Else
