@@ -17,32 +17,32 @@ Public Class FormRegistre
         If System.IO.File.Exists(FileName) = True Then
             XmlDocument.Load(FileName)
             For Each XmlNode In XmlDocument.DocumentElement.ChildNodes
-                Dim ItemOk As New ListViewItem
-                Dim ItemErr As New ListViewItem
-                ItemOk.Text = XmlNode.ChildNodes(0).InnerXml
-                ItemErr.Text = XmlNode.ChildNodes(0).InnerXml
+                Dim ItemErreur As New ListViewItem
+                Dim ItemSucces As New ListViewItem
+                ItemErreur.Text = XmlNode.ChildNodes(0).InnerXml
+                ItemSucces.Text = XmlNode.ChildNodes(0).InnerXml
                 For J = 1 To XmlNode.ChildNodes.Count - 1
                     If XmlNode.ChildNodes(J).Name.ToUpper = "ERREUR" Then
                         ' Text other than True, False or a number makes CBool throw.
                         If Not CBool(XmlNode.ChildNodes(J).InnerXml) Then
-                            ItemErr.ImageIndex = 0
+                            ItemSucces.ImageIndex = 0
                         Else
-                            ItemOk.ImageIndex = 1
+                            ItemErreur.ImageIndex = 1
                         End If
                     Else
                         If Not CBool(XmlNode("Erreur").InnerXml) Then
-                            ItemErr.SubItems.Add(XmlNode.ChildNodes(J).InnerXml)
+                            ItemSucces.SubItems.Add(XmlNode.ChildNodes(J).InnerXml)
                         Else
-                            ItemOk.SubItems.Add(XmlNode.ChildNodes(J).InnerXml)
+                            ItemErreur.SubItems.Add(XmlNode.ChildNodes(J).InnerXml)
                         End If
                     End If
                 Next J
                 ' Inserting at index 0 shows the file's last entry first; errored entries go to
                 ' the first tab.
                 If CBool(XmlNode("Erreur").InnerXml) Then
-                    ListView.Items.Insert(0, ItemOk)
+                    ListView.Items.Insert(0, ItemErreur)
                 Else
-                    ListView2.Items.Insert(0, ItemErr)
+                    ListView2.Items.Insert(0, ItemSucces)
                 End If
 
             Next
