@@ -194,7 +194,7 @@ Public Class Configuration
     ''' than once. The file is reloaded on every call.
     ''' </summary>
     Private Function AvoirValeurConfig(ByVal Element As String)
-        Dim PW As String = ""
+        Dim Valeur As String = ""
 
         If My.Computer.FileSystem.FileExists(pathFichierXML) Then
             Dim xmlFichier As New XmlDocument()
@@ -204,11 +204,11 @@ Public Class Configuration
 
             If xmlNL.Count = 1 Then
                 ' InnerText returns the text unescaped: a stored "&amp;" is read as "&".
-                PW = xmlNL.Item(0).InnerText
+                Valeur = xmlNL.Item(0).InnerText
             End If
         End If
 
-        Return PW
+        Return Valeur
     End Function
 
     ''' <summary>
