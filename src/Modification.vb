@@ -103,7 +103,7 @@ Public Class Modification
     Public Function ModifierInscription() As Boolean
 
         Dim strTypeChangement As String = AvoirTypeChangement()
-        UGlobal.AjouterUnLog("Type de changement : " & strTypeChangement)
+        uGlobal.AjouterUnLog("Type de changement : " & strTypeChangement)
 
         ' An empty change type returns False without calling the service.
         If strTypeChangement <> "" Then
@@ -134,7 +134,7 @@ Public Class Modification
     Private Function ModifierInscriptionSansNAM(ByVal TypeChangement As String) As Boolean
 
         Dim strMsgRetour As String = ""
-        UGlobal.AjouterUnLog("Debut de la procédure ModifierInscriptionAvecNAM")
+        uGlobal.AjouterUnLog("Debut de la procédure ModifierInscriptionAvecNAM")
 
         Dim objServeurPriveNia As New InscrPersAssuGmf
         Dim btValide As Boolean = False
@@ -152,20 +152,20 @@ Public Class Modification
             If strMsgRetour <> String.Empty Then
 
                 If CestUneQuestion(strMsgRetour) AndAlso AjouterLaQuestionAuFichier(strMsgRetour) Then
-                    UGlobal.AjouterUnLog("La RAMQ demande une question")
+                    uGlobal.AjouterUnLog("La RAMQ demande une question")
                     btValide = ModifierInscriptionSansNAM(TypeChangement)
                 Else
-                    UGlobal.AjouterUnRegistre("Impossible de modifier l'inscription de l'enfant : " & fNamParent, uGlobal.TraiterErreurXML(strMsgRetour), True, IO.Path.GetFileName(fPath))
-                    UGlobal.AjouterUnLog(uGlobal.TraiterErreurXML(strMsgRetour))
+                    uGlobal.AjouterUnRegistre("Impossible de modifier l'inscription de l'enfant : " & fNamParent, uGlobal.TraiterErreurXML(strMsgRetour), True, IO.Path.GetFileName(fPath))
+                    uGlobal.AjouterUnLog(uGlobal.TraiterErreurXML(strMsgRetour))
                 End If
             Else
-                UGlobal.AjouterUnRegistre("Modification de l'inscription de l'enfant fait avec succès.", fNamParent, False, IO.Path.GetFileName(fPath))
-                UGlobal.AjouterUnLog("Modification de l'inscription de l'enfant fait avec succès : " & fNamParent)
+                uGlobal.AjouterUnRegistre("Modification de l'inscription de l'enfant fait avec succès.", fNamParent, False, IO.Path.GetFileName(fPath))
+                uGlobal.AjouterUnLog("Modification de l'inscription de l'enfant fait avec succès : " & fNamParent)
                 btValide = True
             End If
         Catch ex As Exception
-            UGlobal.AjouterUnRegistre("Impossible de modifier l'inscription du patient : " & fNamParent, uGlobal.TraiterErreur(ex.ToString), True, System.IO.Path.GetFileName(fPath))
-            UGlobal.AjouterUnLog(uGlobal.TraiterErreur(ex.ToString))
+            uGlobal.AjouterUnRegistre("Impossible de modifier l'inscription du patient : " & fNamParent, uGlobal.TraiterErreur(ex.ToString), True, System.IO.Path.GetFileName(fPath))
+            uGlobal.AjouterUnLog(uGlobal.TraiterErreur(ex.ToString))
         End Try
         Return btValide
 
@@ -218,7 +218,7 @@ Public Class Modification
                 objEnfant.SetAttribute("txt_rep", strRepondreQuestion)
                 objfile.AppendChild(objEnfant)
                 objFichierXML.Save(fPath)
-                UGlobal.AjouterUnLog("Ajout de la réponse : " & strRepondreQuestion & " à la question : " & strNumQuestion)
+                uGlobal.AjouterUnLog("Ajout de la réponse : " & strRepondreQuestion & " à la question : " & strNumQuestion)
                 Return True
             End If
         End If
@@ -233,7 +233,7 @@ Public Class Modification
     Private Function ModifierInscriptionAvecNAM(ByVal TypeChangement As String) As Boolean
 
         Dim strMsgRetour As String = ""
-        UGlobal.AjouterUnLog("Debut de la procédure ModifierInscriptionAvecNAM")
+        uGlobal.AjouterUnLog("Debut de la procédure ModifierInscriptionAvecNAM")
 
         Dim objServeurPriveNia As New InscrPersAssuGmf
         Dim btValide As Boolean = False
@@ -251,20 +251,20 @@ Public Class Modification
             If strMsgRetour <> String.Empty Then
 
                 If CestUneQuestion(strMsgRetour) AndAlso AjouterLaQuestionAuFichier(strMsgRetour) Then
-                    UGlobal.AjouterUnLog("La RAMQ demande une question")
+                    uGlobal.AjouterUnLog("La RAMQ demande une question")
                     btValide = ModifierInscriptionAvecNAM(TypeChangement)
                 Else
-                    UGlobal.AjouterUnRegistre("Impossible de modifier l'inscription du patient : " & fNAM, uGlobal.TraiterErreurXML(strMsgRetour), True, IO.Path.GetFileName(fPath))
-                    UGlobal.AjouterUnLog(uGlobal.TraiterErreurXML(strMsgRetour))
+                    uGlobal.AjouterUnRegistre("Impossible de modifier l'inscription du patient : " & fNAM, uGlobal.TraiterErreurXML(strMsgRetour), True, IO.Path.GetFileName(fPath))
+                    uGlobal.AjouterUnLog(uGlobal.TraiterErreurXML(strMsgRetour))
                 End If
             Else
-                UGlobal.AjouterUnRegistre("Modification de l'inscription du patient fait avec succès.", fNAM, False, IO.Path.GetFileName(fPath))
-                UGlobal.AjouterUnLog("Modification de l'inscription du patient fait avec succès : " & fNAM)
+                uGlobal.AjouterUnRegistre("Modification de l'inscription du patient fait avec succès.", fNAM, False, IO.Path.GetFileName(fPath))
+                uGlobal.AjouterUnLog("Modification de l'inscription du patient fait avec succès : " & fNAM)
                 btValide = True
             End If
         Catch ex As Exception
-            UGlobal.AjouterUnRegistre("Impossible de modifier l'inscription du patient : " & fNAM, uGlobal.TraiterErreur(ex.ToString), True, System.IO.Path.GetFileName(fPath))
-            UGlobal.AjouterUnLog(uGlobal.TraiterErreur(ex.ToString))
+            uGlobal.AjouterUnRegistre("Impossible de modifier l'inscription du patient : " & fNAM, uGlobal.TraiterErreur(ex.ToString), True, System.IO.Path.GetFileName(fPath))
+            uGlobal.AjouterUnLog(uGlobal.TraiterErreur(ex.ToString))
         End Try
         Return btValide
 
